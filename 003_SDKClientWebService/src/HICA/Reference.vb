@@ -1,0 +1,23 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace HICA
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub GetHealthInsuranceClaimAnalysis_T2CompletedEventHandler(ByVal sender As Object, ByVal e As GetHealthInsuranceClaimAnalysis_T2CompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub SendHealthInsuranceClaimSecure_T2CompletedEventHandler(ByVal sender As Object, ByVal e As SendHealthInsuranceClaimSecure_T2CompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub SendHealthInsuranceClaim_T2CompletedEventHandler(ByVal sender As Object, ByVal e As SendHealthInsuranceClaim_T2CompletedEventArgs)
+    
+End Namespace

@@ -1,0 +1,23 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace HIX
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub CallHIXCompletedEventHandler(ByVal sender As Object, ByVal e As CallHIXCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub LogActivityCompletedEventHandler(ByVal sender As Object, ByVal e As LogActivityCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub RunCompletedEventHandler(ByVal sender As Object, ByVal e As RunCompletedEventArgs)
+    
+End Namespace

@@ -1,0 +1,19 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace ServiceHospitalBeds
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub SetHospitalBedSecure_T2CompletedEventHandler(ByVal sender As Object, ByVal e As SetHospitalBedSecure_T2CompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.1")>  _
+    Friend Delegate Sub SetHospitalBed_T2CompletedEventHandler(ByVal sender As Object, ByVal e As SetHospitalBed_T2CompletedEventArgs)
+    
+End Namespace
