@@ -259,5 +259,10 @@ namespace BraviRo
         string GetPresHeaderByHIDInLine(string Issuer, string Assigner, string Type, string sEPrescriptionID);
 
 #endregion
+
+        /// <summary>
+        /// استعلام بيمه بيمار با شناسه فرد و درخواست دهنده، هر دو به صورت JSON يک DO_IDENTIFIER، و ارائه خروجي در فرمت JSON
+        /// </summary>
+        string CallupInsuranceByPersonIDJSON(string PersonIDJSON, string ProviderIDJSON);
     }
 }

@@ -931,8 +931,7 @@ namespace BraviRo
         /// <returns></returns>
         public string CallupInsuranceByPersonIDJSON(string PersonIDJSON, string ProviderIDJSON)
         {
-            // Both arguments are JSON for a DO_IDENTIFIER. With ClassInterfaceType.None, this
-            // method is not on ISepasInterface, so COM clients cannot call it.
+            // Both arguments are JSON for a DO_IDENTIFIER.
             SDK.DataModel.DO_IDENTIFIER PatientPerson = Newtonsoft.Json.JsonConvert.DeserializeObject<SDK.DataModel.DO_IDENTIFIER>(PersonIDJSON);
             SDK.DataModel.DO_IDENTIFIER RequesterProvider = Newtonsoft.Json.JsonConvert.DeserializeObject<SDK.DataModel.DO_IDENTIFIER>(ProviderIDJSON);
             return Newtonsoft.Json.JsonConvert.SerializeObject(mService.CallupInsurance(PatientPerson, RequesterProvider));
