@@ -264,6 +264,7 @@ namespace QuateNor
             m_CurSendEPress = new CDrugPrescRequest_C();
             m_CurSendEPress.ElectronicPrescHead = ElectronicPrescHead;
             m_CurSendEPress.HashedString = HashedString;
+            m_CurSendEPress.BarcodesList = BarcodesList;
             // The list is sized once here; SetDetail4EPresc4Send must then fill each index from 0
             // to DetailCount - 1, because a slot left unset is serialized as null and an index
             // outside that range throws.
