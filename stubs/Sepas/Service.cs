@@ -129,20 +129,22 @@ namespace SDK
                 message = JToken.FromObject(Obj).ToObject<DispensedPrescriptionsMessageVO>();
             }
 
+            // Each failure is the failing field's path and its name.
             List<KeyValuePair<string, string>> failures = new List<KeyValuePair<string, string>>();
+            void Fail(string fieldPath, string field) => failures.Add(new KeyValuePair<string, string>(fieldPath, field));
             if (PersonCode(message == null ? null : message.Person) == null)
             {
-                failures.Add(new KeyValuePair<string, string>("Person.NationalCode", "NationalCode or OtherIdentifier"));
+                Fail("Person.NationalCode", "NationalCode or OtherIdentifier");
             }
             DispensedPrescriptionsVO dispensed = message == null || message.Composition == null ? null : message.Composition.DispensedPrescriptions;
             string path = "Composition.DispensedPrescriptions.";
             if (dispensed == null || dispensed.DateDispense == null || dispensed.DateDispense.Year == null)
             {
-                failures.Add(new KeyValuePair<string, string>(path + "DateDispense", "DateDispense"));
+                Fail(path + "DateDispense", "DateDispense");
             }
             if (dispensed == null || dispensed.MedicationDispensed == null || dispensed.MedicationDispensed.Length == 0)
             {
-                failures.Add(new KeyValuePair<string, string>(path + "MedicationDispensed", "MedicationDispensed"));
+                Fail(path + "MedicationDispensed", "MedicationDispensed");
             }
             else
             {
@@ -152,11 +154,11 @@ namespace SDK
                     string rowPath = path + "MedicationDispensed[" + i + "]";
                     if (row == null)
                     {
-                        failures.Add(new KeyValuePair<string, string>(rowPath, "MedicationDispensed[" + i + "]"));
+                        Fail(rowPath, "MedicationDispensed[" + i + "]");
                     }
                     else if (!IsCoded(row.DrugName) && !IsCoded(row.ProductCode))
                     {
-                        failures.Add(new KeyValuePair<string, string>(rowPath + ".DrugName", "MedicationDispensed[" + i + "].DrugName or ProductCode"));
+                        Fail(rowPath + ".DrugName", "MedicationDispensed[" + i + "].DrugName or ProductCode");
                     }
                 }
             }
