@@ -175,8 +175,9 @@ namespace Tamin
                 case "/api/Barcode/Inquiry":
                     return BarcodeInquiry(JsonConvert.DeserializeObject<CBarcodeTO>(body));
                 case "/api/Barcode/Reactivation":
-                    CEprescHead head = FindHead(Field(body, "prescriptionId"));
-                    return head == null ? Error("E406", "Unknown prescription " + Field(body, "prescriptionId")) : Reply(head);
+                    string prescriptionId = Field(body, "prescriptionId");
+                    CEprescHead head = FindHead(prescriptionId);
+                    return head == null ? Error("E406", "Unknown prescription " + prescriptionId) : Reply(head);
                 case "/api/DrugStore/RemovePresc":
                     string requestId = Field(body, "RequestId");
                     return requestId != null && mRequests.Remove(requestId) ? Reply(requestId) : Error("E407", "Unknown request " + requestId);
@@ -212,9 +213,10 @@ namespace Tamin
                 price += count * Number(drug.MaxDrugPrice);
                 phaPrice += count * Number(drug.PhaDrugPrice);
             }
+            CWarning[] warned = warnings.Count > 0 ? warnings.ToArray() : null;
             if (errors.Count > 0)
             {
-                return Reply(null, errors.ToArray(), warnings.Count > 0 ? warnings.ToArray() : null);
+                return Reply(null, errors.ToArray(), warned);
             }
             CDrugEPrescResponse response = new CDrugEPrescResponse
             {
@@ -225,8 +227,8 @@ namespace Tamin
                 PhaRequestPrice = phaPrice.ToString(CultureInfo.InvariantCulture),
                 Details = details.ToArray()
             };
-            mRequests[response.RequestId] = new KeptRequest { Response = response, WaitsForConfirmation = warnings.Count > 0 };
-            return Reply(response, null, warnings.Count > 0 ? warnings.ToArray() : null);
+            mRequests[response.RequestId] = new KeptRequest { Response = response, WaitsForConfirmation = warned != null };
+            return Reply(response, null, warned);
         }
 
         private string PostPrescWithWarnings(string temporarySubmittingCode)
