@@ -300,6 +300,7 @@ namespace BraviRo
                 m_CurPress.Person.LastName = "";
                 m_CurPress.Person.FullName = LastName;
             }
+            m_CurPress.Person.Father_FirstName = FatherName;
 
             // BirthDate must be "yyyyMMdd" or empty. BirthTime must be "HH:mm" or "HH:mm:ss", or
             // empty. Empty values leave the field null.
@@ -1302,11 +1303,12 @@ namespace BraviRo
         public string DisplayPersonInfoInForm(string Parameters)
         {
             // The form is created and shown on the calling thread. ShowDialog blocks until it
-            // closes, and the method always returns "0".
+            // closes; the form is then disposed, and the method always returns "0".
             PersonInfoForm myp = new PersonInfoForm();
             SDK.DataModel.PersonInfoVO PersonInfoVO = Newtonsoft.Json.JsonConvert.DeserializeObject<SDK.DataModel.PersonInfoVO>(Parameters);
             myp.FullGridForPerson(PersonInfoVO);
             myp.ShowDialog();
+            myp.Dispose();
             return "0";
         }
         /// <summary>
@@ -1328,9 +1330,9 @@ namespace BraviRo
         {
             byte[] bytes = System.Text.Encoding.Unicode.GetBytes(str);
             string asciiCharacters = string.Empty;
-            foreach (byte b in bytes)
+            for (int i = 0; i < bytes.Length; i += 2)
             {
-                asciiCharacters += string.Format("{0}{1}", @"\u", b.ToString("X"));
+                asciiCharacters += string.Format("{0}{1}", @"\u", (bytes[i] | bytes[i + 1] << 8).ToString("X4"));
             }
             return asciiCharacters;
         }

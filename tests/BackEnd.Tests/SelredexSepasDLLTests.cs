@@ -299,7 +299,7 @@ namespace BackEnd.Tests
         public void ConvertsTextToUnicodeEscapesAndThroughUTF8()
         {
             SelredexSepasDLL sepas = new SelredexSepasDLL();
-            Assert.Equal(@"\u41\u0\u45\u6", sepas.ToUnicode("Aم"));
+            Assert.Equal(@"\u0041\u0645", sepas.ToUnicode("Aم"));
             Assert.Equal("سلام", sepas.FromUTF8("سلام"));
         }
     }
