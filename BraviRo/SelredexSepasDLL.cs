@@ -9,7 +9,7 @@ namespace BraviRo
     /// DLL ارتباط با اپراتور
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
-    public class SelredexSepasDLL : MarshalByRefObject, BraviRo.ISepasInterface
+    public class SelredexSepasDLL : MarshalByRefObject, ISepasInterface
     {
 
         /// <summary>
@@ -60,8 +60,7 @@ namespace BraviRo
         /// </summary>
         public int Add(int i1, int i2)
         {
-            int ires = i1 + i2;
-            return ires;            
+            return i1 + i2;
         }
 
         /// <summary>
@@ -532,7 +531,7 @@ namespace BraviRo
             // The row must already have been set by SetPresDetail. Otherwise the slot is null and
             // this throws NullReferenceException. An out-of-range Row throws
             // IndexOutOfRangeException.
-            m_CurPress.Composition.DispensedPrescriptions.MedicationDispensed[Row].ReplaceMedication = SetMedicationDispensedVO(BatchNumber, Drug_FDO_Code, Drug_IRC, DrugName, DeliveredNumber, PatientCost, InsuranceCost, TotalCost, Description, Frequency_Value, Frequency_Code, Route_Value, Route_Code, Shape_Value, Shape_Code); ;
+            m_CurPress.Composition.DispensedPrescriptions.MedicationDispensed[Row].ReplaceMedication = SetMedicationDispensedVO(BatchNumber, Drug_FDO_Code, Drug_IRC, DrugName, DeliveredNumber, PatientCost, InsuranceCost, TotalCost, Description, Frequency_Value, Frequency_Code, Route_Value, Route_Code, Shape_Value, Shape_Code);
             // The return value is the whole dispensed block, not just this row, so its size grows
             // with the number of rows.
             return Newtonsoft.Json.JsonConvert.SerializeObject(m_CurPress.Composition.DispensedPrescriptions);
@@ -562,7 +561,7 @@ namespace BraviRo
             // This overwrites the slot, so any ReplaceMedication set earlier for this Row is lost.
             // To keep it, call SetPresDetail before SetPresDetailReplaceMedication. Row must be
             // between 0 and NumberOfDrugs-1.
-            m_CurPress.Composition.DispensedPrescriptions.MedicationDispensed[Row] = SetMedicationDispensedVO(BatchNumber, Drug_FDO_Code, Drug_IRC, DrugName, DeliveredNumber, PatientCost, InsuranceCost, TotalCost, Description, Frequency_Value, Frequency_Code, Route_Value, Route_Code, Shape_Value, Shape_Code); ;
+            m_CurPress.Composition.DispensedPrescriptions.MedicationDispensed[Row] = SetMedicationDispensedVO(BatchNumber, Drug_FDO_Code, Drug_IRC, DrugName, DeliveredNumber, PatientCost, InsuranceCost, TotalCost, Description, Frequency_Value, Frequency_Code, Route_Value, Route_Code, Shape_Value, Shape_Code);
             return Newtonsoft.Json.JsonConvert.SerializeObject(m_CurPress.Composition.DispensedPrescriptions);
         }
 
@@ -886,8 +885,7 @@ namespace BraviRo
             // The eString argument is never used. This sends the sample prescription, overwrites
             // the current one and reinitialises the service, so call it only when no real
             // prescription is in progress.
-            SDK.DataModel.ResultVO sResult = new SDK.DataModel.ResultVO();
-            sResult = mService.SaveDispensedPrescription(PrepareTestPress());
+            SDK.DataModel.ResultVO sResult = mService.SaveDispensedPrescription(PrepareTestPress());
 
             return Newtonsoft.Json.JsonConvert.SerializeObject(sResult);
         }
@@ -1036,11 +1034,8 @@ namespace BraviRo
         /// <returns></returns>
         public string GetPersonByBirthJSON(string NationalCode, int BirthYear)
         {
-            string sdataret;
-
             // The result is passed through as JSON. A null service result serialises to "null".
-            sdataret = Newtonsoft.Json.JsonConvert.SerializeObject(mService.GetPersonByBirth(NationalCode, BirthYear));
-            return sdataret;
+            return Newtonsoft.Json.JsonConvert.SerializeObject(mService.GetPersonByBirth(NationalCode, BirthYear));
         }
 
         /// <summary>
@@ -1052,10 +1047,9 @@ namespace BraviRo
         public string GetPersonByBirthInLines(string NationalCode, int BirthYear)
         {
             string s = "";
-            SDK.DataModel.PersonVO PersonVO = new SDK.DataModel.PersonVO();
             // A null result from the service throws NullReferenceException on the first field
             // read.
-            PersonVO = mService.GetPersonByBirth(NationalCode, BirthYear);
+            SDK.DataModel.PersonVO PersonVO = mService.GetPersonByBirth(NationalCode, BirthYear);
             //جزئیات بسته خروجی بیمه
             s += DO_DATE2LineStr(PersonVO.BirthDate, "BirthDate");
             s += DO_DATE2LineStr(PersonVO.DeathDate, "DeathDate");
@@ -1129,8 +1123,7 @@ namespace BraviRo
         {
             // The result is not checked for null, so a missing drug throws on the first field
             // read.
-            SDK.DataModel.DrugInfoVO DrugInfoVO = new SDK.DataModel.DrugInfoVO();
-            DrugInfoVO = mService.GetDrugInfoByIRC(DrugIRC);
+            SDK.DataModel.DrugInfoVO DrugInfoVO = mService.GetDrugInfoByIRC(DrugIRC);
 
             string s = "";
 
@@ -1169,10 +1162,9 @@ namespace BraviRo
         /// <returns></returns>
         public string GetEquipmentInfoByIRCInLine(string EquipmentIRC)
         {
-            SDK.DataModel.EquipmentInfoVO EquipmentInfoVO = new SDK.DataModel.EquipmentInfoVO();
             // The result is not checked for null, so a missing item throws on the first field
             // read.
-            EquipmentInfoVO = mService.GetEquipmentInfoByIRC(EquipmentIRC);
+            SDK.DataModel.EquipmentInfoVO EquipmentInfoVO = mService.GetEquipmentInfoByIRC(EquipmentIRC);
             string s = "";
 
             s += String2LineStr(EquipmentInfoVO.EnFullTradeName, "EnFullTradeName");
@@ -1222,10 +1214,8 @@ namespace BraviRo
             IDENTIFIER.Assigner = "Med_Council";
             IDENTIFIER.Type = "Med_ID";
 
-            SDK.DataModel.HealthcareProviderVO HealthcareProviderVO = new SDK.DataModel.HealthcareProviderVO();
-
             // A null result is not handled and throws on the first field read.
-            HealthcareProviderVO = mService.GetHealthCareProviderInfo(IDENTIFIER);
+            SDK.DataModel.HealthcareProviderVO HealthcareProviderVO = mService.GetHealthCareProviderInfo(IDENTIFIER);
 
             //----تبدیل خروجی به رشته
             string retStr = "";
@@ -1346,10 +1336,8 @@ namespace BraviRo
         {
             // Encoding a string to UTF-8 and decoding it again gives back the same text for
             // ordinary strings.
-            System.Text.Encoding sendencoder = System.Text.Encoding.UTF8;
             byte[] utfBytes = System.Text.Encoding.UTF8.GetBytes(s_unicode);
-            string msg = System.Text.Encoding.UTF8.GetString(utfBytes);
-            return msg;
+            return System.Text.Encoding.UTF8.GetString(utfBytes);
 
         }
 
@@ -1382,10 +1370,7 @@ namespace BraviRo
 
             // The result is returned as JSON only. Unlike GetPresHeaderByHIDInLine, this does not
             // fill the row cache.
-            SDK.DataModel.MedicationPrescriptionsMessageVO PressMessageVO = new SDK.DataModel.MedicationPrescriptionsMessageVO();
-            PressMessageVO = mService.GetPrescriptionMessageByHID(EPrescriptionID);
-
-            return Newtonsoft.Json.JsonConvert.SerializeObject(PressMessageVO);
+            return Newtonsoft.Json.JsonConvert.SerializeObject(mService.GetPrescriptionMessageByHID(EPrescriptionID));
         }
 
 
@@ -1538,10 +1523,7 @@ namespace BraviRo
             EPrescriptionID.Assigner = Assigner;
             EPrescriptionID.Type = Type;
 
-            SDK.DataModel.MedicationPrescriptionsMessageVO PressMessageVO = new SDK.DataModel.MedicationPrescriptionsMessageVO();
-
-
-            PressMessageVO = mService.GetPrescriptionMessageByHID(EPrescriptionID);
+            SDK.DataModel.MedicationPrescriptionsMessageVO PressMessageVO = mService.GetPrescriptionMessageByHID(EPrescriptionID);
 
             string retStr = "";
 
@@ -1681,20 +1663,20 @@ namespace BraviRo
             }
             if (dt.ID != null)
             {
-                retStr += Environment.NewLine + sn + "_ID:" + dt.ID.ToString();
+                retStr += Environment.NewLine + sn + "_ID:" + dt.ID;
             }
 
             if (dt.Type != null)
             {
-                retStr += Environment.NewLine + sn + "_Type:" + dt.Type.ToString();
+                retStr += Environment.NewLine + sn + "_Type:" + dt.Type;
             }
             if (dt.Assigner != null)
             {
-                retStr += Environment.NewLine + sn + "_Assigner:" + dt.Assigner.ToString();
+                retStr += Environment.NewLine + sn + "_Assigner:" + dt.Assigner;
             }
             if (dt.Issuer != null)
             {
-                retStr += Environment.NewLine + sn + "_Issuer:" + dt.Issuer.ToString();
+                retStr += Environment.NewLine + sn + "_Issuer:" + dt.Issuer;
             }
 
             return retStr;
@@ -1744,16 +1726,16 @@ namespace BraviRo
             }
             if (dt.Coded_string != null)
             {
-                retStr += Environment.NewLine + sn + "_Code:" + dt.Coded_string.ToString();
+                retStr += Environment.NewLine + sn + "_Code:" + dt.Coded_string;
             }
 
             if (dt.Value != null)
             {
-                retStr += Environment.NewLine + sn + "_Value:" + dt.Value.ToString();
+                retStr += Environment.NewLine + sn + "_Value:" + dt.Value;
             }
             if (dt.Terminology_id != null)
             {
-                retStr += Environment.NewLine + sn + "_Terminology_id:" + dt.Terminology_id.ToString();
+                retStr += Environment.NewLine + sn + "_Terminology_id:" + dt.Terminology_id;
             }
             return retStr;
         }
@@ -1777,7 +1759,7 @@ namespace BraviRo
             {
                 return retStr;
             }
-            retStr += Environment.NewLine + sn + ":" + dt.ToString();
+            retStr += Environment.NewLine + sn + ":" + dt;
             return retStr;
         }
 
