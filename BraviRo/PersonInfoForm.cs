@@ -28,7 +28,7 @@ namespace BraviRo
         /// <summary>
         /// پر کردن جدول با ويژگي هاي مقدار دار فرد
         /// </summary>
-        public void FullGridForPerson(SDK.DataModel.PersonInfoVO Person)
+        public void FillGridForPerson(SDK.DataModel.PersonInfoVO Person)
         {
             mGrid.Rows.Clear();
             if (Person == null)

@@ -979,48 +979,48 @@ namespace BraviRo
             ProviderIdentifier.Assigner = ProviderAssigner;
             ProviderIdentifier.Type = ProviderType;
             // ايجاد بسته خروجي بيمه
-            SDK.DataModel.InsuranceInquiryVO[] CallupInsuranceVO2;
+            SDK.DataModel.InsuranceInquiryVO[] InsuranceInquiries;
             // Codes longer than 10 characters are sent as a BAFIA identifier, using the same rule
             // as SetPresPerson. A null NationalCode throws.
             if (NationalCode.Length > 10)
             {
-                SDK.DataModel.DO_IDENTIFIER DO_IDENTIFIER = new SDK.DataModel.DO_IDENTIFIER();
-                DO_IDENTIFIER.ID = NationalCode;
-                DO_IDENTIFIER.Issuer = "MOI_BAFIA";
-                DO_IDENTIFIER.Assigner =  "MOI_BAFIA";
-                DO_IDENTIFIER.Type = "BAFIA_ID";
-                CallupInsuranceVO2 = mService.CallupInsurance(DO_IDENTIFIER, ProviderIdentifier);
+                SDK.DataModel.DO_IDENTIFIER PersonIdentifier = new SDK.DataModel.DO_IDENTIFIER();
+                PersonIdentifier.ID = NationalCode;
+                PersonIdentifier.Issuer = "MOI_BAFIA";
+                PersonIdentifier.Assigner =  "MOI_BAFIA";
+                PersonIdentifier.Type = "BAFIA_ID";
+                InsuranceInquiries = mService.CallupInsurance(PersonIdentifier, ProviderIdentifier);
             }
             else
             {
-                 CallupInsuranceVO2 = mService.CallupInsurance(NationalCode, ProviderIdentifier);
+                 InsuranceInquiries = mService.CallupInsurance(NationalCode, ProviderIdentifier);
             }
             //جزئیات بسته خروجی بیمه
             int i;
             string s = "";
             // A null result array throws here. An empty array yields "".
-            for (i = 0; i < CallupInsuranceVO2.Length; i++)
+            for (i = 0; i < InsuranceInquiries.Length; i++)
             {
                 // Each record starts with a header line holding its zero-based index, for example
                 // "InsuranceInquiryVO:0". Its fields follow, each on its own line.
                 s += Environment.NewLine + "InsuranceInquiryVO:" + i.ToString();
-                s += String2LineStr(CallupInsuranceVO2[i].InquiryID, "InquiryID");
-                s += String2LineStr(CallupInsuranceVO2[i].FirstName, "FirstName");
-                s += String2LineStr(CallupInsuranceVO2[i].LastName, "LastName");
-                s += String2LineStr(CallupInsuranceVO2[i].Nationalcode, "Nationalcode");
-                s += DO_DATE2LineStr(CallupInsuranceVO2[i].ExpirationDate, "ExpirationDate");
-                s += String2LineStr(CallupInsuranceVO2[i].Address, "Address");
-                s += DO_DATE2LineStr(CallupInsuranceVO2[i].BirthDate, "BirthDate");
-                s += DO_CODED_TEXT2LineStr(CallupInsuranceVO2[i].Gender, "Gender");
-                s += DO_IDENTIFIER2LineStr(CallupInsuranceVO2[i].InsuranceNumber, "InsuranceNumber");
-                s += DO_CODED_TEXT2LineStr(CallupInsuranceVO2[i].Insurer, "Insurer");
-                s += DO_CODED_TEXT2LineStr(CallupInsuranceVO2[i].InsurerBox, "InsurerBox");
-                s += DO_CODED_TEXT2LineStr(CallupInsuranceVO2[i].MaritalStatus, "MaritalStatus");
+                s += String2LineStr(InsuranceInquiries[i].InquiryID, "InquiryID");
+                s += String2LineStr(InsuranceInquiries[i].FirstName, "FirstName");
+                s += String2LineStr(InsuranceInquiries[i].LastName, "LastName");
+                s += String2LineStr(InsuranceInquiries[i].Nationalcode, "Nationalcode");
+                s += DO_DATE2LineStr(InsuranceInquiries[i].ExpirationDate, "ExpirationDate");
+                s += String2LineStr(InsuranceInquiries[i].Address, "Address");
+                s += DO_DATE2LineStr(InsuranceInquiries[i].BirthDate, "BirthDate");
+                s += DO_CODED_TEXT2LineStr(InsuranceInquiries[i].Gender, "Gender");
+                s += DO_IDENTIFIER2LineStr(InsuranceInquiries[i].InsuranceNumber, "InsuranceNumber");
+                s += DO_CODED_TEXT2LineStr(InsuranceInquiries[i].Insurer, "Insurer");
+                s += DO_CODED_TEXT2LineStr(InsuranceInquiries[i].InsurerBox, "InsurerBox");
+                s += DO_CODED_TEXT2LineStr(InsuranceInquiries[i].MaritalStatus, "MaritalStatus");
                 // The picture is appended as one Base64 line, which can make the text very large.
-                s += String2LineStr(CallupInsuranceVO2[i].PictureB64, "PictureB64");
-                s += String2LineStr(CallupInsuranceVO2[i].PostalCode, "PostalCode");
-                s += String2LineStr(CallupInsuranceVO2[i].RecommendationMessage, "RecommendationMessage");
-                s += String2LineStr(CallupInsuranceVO2[i].ErrorMessage, "ErrorMessage");
+                s += String2LineStr(InsuranceInquiries[i].PictureB64, "PictureB64");
+                s += String2LineStr(InsuranceInquiries[i].PostalCode, "PostalCode");
+                s += String2LineStr(InsuranceInquiries[i].RecommendationMessage, "RecommendationMessage");
+                s += String2LineStr(InsuranceInquiries[i].ErrorMessage, "ErrorMessage");
             }
 
             return s;
@@ -1069,25 +1069,25 @@ namespace BraviRo
         /// <returns></returns>
         public string GetActivePrescriptionIDByNationalCodeJSON(string NationalCode)
         {
-            SDK.DataModel.DO_IDENTIFIER[] dret;
+            SDK.DataModel.DO_IDENTIFIER[] PrescriptionIDs;
             // Up to 10 characters is queried as a national code. Longer values are queried as a
             // BAFIA person identifier. A null value throws.
             if (NationalCode.Length <= 10) 
             { 
-                dret = mService.GetActivePrescriptionIDByNationalCode(NationalCode);
+                PrescriptionIDs = mService.GetActivePrescriptionIDByNationalCode(NationalCode);
             }
             else
             {
-                SDK.DataModel.DO_IDENTIFIER DO_IDENTIFIER = new SDK.DataModel.DO_IDENTIFIER();
-                DO_IDENTIFIER.ID = NationalCode;
-                DO_IDENTIFIER.Issuer = "MOI_BAFIA";
-                DO_IDENTIFIER.Assigner = "MOI_BAFIA";
-                DO_IDENTIFIER.Type = "BAFIA_ID";
-                dret = mService.GetActivePrescriptionIDByPersonIdentifier(DO_IDENTIFIER);
+                SDK.DataModel.DO_IDENTIFIER PersonIdentifier = new SDK.DataModel.DO_IDENTIFIER();
+                PersonIdentifier.ID = NationalCode;
+                PersonIdentifier.Issuer = "MOI_BAFIA";
+                PersonIdentifier.Assigner = "MOI_BAFIA";
+                PersonIdentifier.Type = "BAFIA_ID";
+                PrescriptionIDs = mService.GetActivePrescriptionIDByPersonIdentifier(PersonIdentifier);
             }
 
             // A null result serialises as "null" and an empty one as "[]".
-            return Newtonsoft.Json.JsonConvert.SerializeObject(dret);
+            return Newtonsoft.Json.JsonConvert.SerializeObject(PrescriptionIDs);
 
         }
         /// <summary>
@@ -1189,13 +1189,13 @@ namespace BraviRo
         {
             // ProviderID is always looked up as a medical council ID. Other identifier types
             // cannot be queried through this method.
-            SDK.DataModel.DO_IDENTIFIER IDENTIFIER = new SDK.DataModel.DO_IDENTIFIER();
-            IDENTIFIER.ID = ProviderID;
-            IDENTIFIER.Issuer = "Med_Council";
-            IDENTIFIER.Assigner = "Med_Council";
-            IDENTIFIER.Type = "Med_ID";
+            SDK.DataModel.DO_IDENTIFIER ProviderIdentifier = new SDK.DataModel.DO_IDENTIFIER();
+            ProviderIdentifier.ID = ProviderID;
+            ProviderIdentifier.Issuer = "Med_Council";
+            ProviderIdentifier.Assigner = "Med_Council";
+            ProviderIdentifier.Type = "Med_ID";
 
-            return Newtonsoft.Json.JsonConvert.SerializeObject(mService.GetHealthCareProviderInfo(IDENTIFIER));
+            return Newtonsoft.Json.JsonConvert.SerializeObject(mService.GetHealthCareProviderInfo(ProviderIdentifier));
         }
 
         /// <summary>
@@ -1208,14 +1208,14 @@ namespace BraviRo
             //---برای کاهش اختصاص داده شده
             GC.Collect();
 
-            SDK.DataModel.DO_IDENTIFIER IDENTIFIER = new SDK.DataModel.DO_IDENTIFIER();
-            IDENTIFIER.ID = ProviderID;
-            IDENTIFIER.Issuer = "Med_Council";
-            IDENTIFIER.Assigner = "Med_Council";
-            IDENTIFIER.Type = "Med_ID";
+            SDK.DataModel.DO_IDENTIFIER ProviderIdentifier = new SDK.DataModel.DO_IDENTIFIER();
+            ProviderIdentifier.ID = ProviderID;
+            ProviderIdentifier.Issuer = "Med_Council";
+            ProviderIdentifier.Assigner = "Med_Council";
+            ProviderIdentifier.Type = "Med_ID";
 
             // A null result is not handled and throws on the first field read.
-            SDK.DataModel.HealthcareProviderVO HealthcareProviderVO = mService.GetHealthCareProviderInfo(IDENTIFIER);
+            SDK.DataModel.HealthcareProviderVO HealthcareProviderVO = mService.GetHealthCareProviderInfo(ProviderIdentifier);
 
             //----تبدیل خروجی به رشته
             string retStr = "";
@@ -1294,11 +1294,11 @@ namespace BraviRo
         {
             // The form is created and shown on the calling thread. ShowDialog blocks until it
             // closes; the form is then disposed, and the method always returns "0".
-            PersonInfoForm myp = new PersonInfoForm();
+            PersonInfoForm PersonForm = new PersonInfoForm();
             SDK.DataModel.PersonInfoVO PersonInfoVO = Newtonsoft.Json.JsonConvert.DeserializeObject<SDK.DataModel.PersonInfoVO>(Parameters);
-            myp.FullGridForPerson(PersonInfoVO);
-            myp.ShowDialog();
-            myp.Dispose();
+            PersonForm.FillGridForPerson(PersonInfoVO);
+            PersonForm.ShowDialog();
+            PersonForm.Dispose();
             return "0";
         }
         /// <summary>
