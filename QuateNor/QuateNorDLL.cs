@@ -80,8 +80,7 @@ namespace QuateNor
             HttpWebResponse Res = (HttpWebResponse)Req.GetResponse();
             using (StreamReader streamReader = new StreamReader(Res.GetResponseStream()))
             {
-                string result = streamReader.ReadToEnd();
-                return result.ToString();
+                return streamReader.ReadToEnd();
             }
         }
 
@@ -124,15 +123,13 @@ namespace QuateNor
         public string WebClientDownloadString(string sURL)
         {
             m_Client.Encoding = Encoding.UTF8;
-            string content = m_Client.DownloadString(sURL);
-            return content;
+            return m_Client.DownloadString(sURL);
         }
 
         public string WebClientUploadString(string sURL, string sData)
         {
             m_Client.Encoding = Encoding.UTF8;
-            string content = m_Client.UploadString(sURL, sData);
-            return content;
+            return m_Client.UploadString(sURL, sData);
         }
 
         public string GetToken(string sURL, string sUsername, string sPassword, string sSoftwareClientID, string sSoftwareClientSecret)
@@ -144,8 +141,7 @@ namespace QuateNor
                 sURL = m_sTokenURL + @"/api/acl/authenticate";
             }
 
-            string sPostData;
-            sPostData = "{\"username\":" + JsonString(sUsername) + ",\"password\":" + JsonString(sPassword) + "," +
+            string sPostData = "{\"username\":" + JsonString(sUsername) + ",\"password\":" + JsonString(sPassword) + "," +
                 "\"SoftwareClientID\":" + JsonString(sSoftwareClientID) + ",\"SoftwareClientSecret\":" + JsonString(sSoftwareClientSecret) + "}";
             // The whole raw response body is kept as the token and later sent unchanged as the
             // Authorization header by every other call, so GetToken must run before any of them.
@@ -165,10 +161,9 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             AddWebClientQueryString("Nationalcode", sNationalCode);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
+            string sData = WebClientDownloadString(sURL);
             // Stored so the count and detail accessors below can read it without another request.
-            m_CurPatHeadPressList = Newtonsoft.Json.JsonConvert.DeserializeObject<QuateNor.CPresHeadQuery>(sData);
+            m_CurPatHeadPressList = Newtonsoft.Json.JsonConvert.DeserializeObject<CPresHeadQuery>(sData);
 
             return sData;
         }
@@ -204,9 +199,8 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             AddWebClientQueryString("HeadPrescId", HeadPrescId);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
-            m_CurHeadPress = Newtonsoft.Json.JsonConvert.DeserializeObject<QuateNor.DetailOfPressQuery>(sData);
+            string sData = WebClientDownloadString(sURL);
+            m_CurHeadPress = Newtonsoft.Json.JsonConvert.DeserializeObject<DetailOfPressQuery>(sData);
 
             return sData;
         }
@@ -246,9 +240,7 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             AddWebClientQueryString("natCode", sNationalCode);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
-            return sData;
+            return WebClientDownloadString(sURL);
         }
 
         public string PrepareEPresc4Send(string ElectronicPrescHead, string BarcodesList, string HashedString, int DetailCount)
@@ -260,7 +252,6 @@ namespace QuateNor
             if (BarcodesList == null)
                 BarcodesList = "";
 
-            string s = "";
             m_CurSendEPress = new CDrugPrescRequest_C();
             m_CurSendEPress.ElectronicPrescHead = ElectronicPrescHead;
             m_CurSendEPress.HashedString = HashedString;
@@ -268,15 +259,15 @@ namespace QuateNor
             // The list is sized once here; SetDetail4EPresc4Send must then fill each index from 0
             // to DetailCount - 1, because a slot left unset is serialized as null and an index
             // outside that range throws.
-            m_CurSendEPress.drugsList = new QuateNor.CDrug[DetailCount];
-            return s;
+            m_CurSendEPress.drugsList = new CDrug[DetailCount];
+            return "";
         }
 
         public string SetDetail4EPresc4Send(int Idx, string DrugCode, string DrugName, string DrugForm, string RequestedCount, string MaxDrugPrice, string PhaDrugPrice, string InsuranceStatus, string IsInDoctorSpecialty, string RequiresBarcodeInquiry, string NeededToHaveFile, string HospitalDrug, string MaxAge, string MaxCount)
         {
             // Each call replaces the whole entry at Idx, so setting the same index twice keeps
             // only the last values.
-            m_CurSendEPress.drugsList[Idx] = new QuateNor.CDrug();
+            m_CurSendEPress.drugsList[Idx] = new CDrug();
             m_CurSendEPress.drugsList[Idx].DrugCode = DrugCode;
             m_CurSendEPress.drugsList[Idx].DrugName = DrugName;
             m_CurSendEPress.drugsList[Idx].DrugForm = DrugForm;
@@ -292,8 +283,7 @@ namespace QuateNor
             m_CurSendEPress.drugsList[Idx].MaxCount = MaxCount;
             // Returns the full request as it stands so far, including null slots for details not
             // yet set.
-            string s = Newtonsoft.Json.JsonConvert.SerializeObject(m_CurSendEPress);
-            return s;
+            return Newtonsoft.Json.JsonConvert.SerializeObject(m_CurSendEPress);
         }
 
         public string PostEPresc(string sURL)
@@ -316,7 +306,7 @@ namespace QuateNor
 
             // The parsed response is kept so GetAllErrorsOfPostEPrescResponse can report on it
             // after the call returns.
-            m_CurSendEPressResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<QuateNor.CPostPrescQuery>(m_CurSendEPressResponseJSON);
+            m_CurSendEPressResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<CPostPrescQuery>(m_CurSendEPressResponseJSON);
 
             return m_CurSendEPressResponseJSON;
         }
@@ -366,15 +356,13 @@ namespace QuateNor
             {
                 sURL = m_sServiceURL + @"/api/Epresc/PostReferedPresc";
             }
-            string sPostData;
             // Built by hand with JsonString so quotes or backslashes in the values stay valid
             // JSON.
-            sPostData = "{\"HeadId\":" + JsonString(HeadId) + ",\"ReferReason\":" + JsonString(ReferReason) + "}";
+            string sPostData = "{\"HeadId\":" + JsonString(HeadId) + ",\"ReferReason\":" + JsonString(ReferReason) + "}";
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             m_Client.Encoding = Encoding.UTF8;
-            string s = m_Client.UploadString(sURL, sPostData);
-            return s;
+            return m_Client.UploadString(sURL, sPostData);
         }
 
         public string PrepareNonElectronicPresc(string PatientId, string DocId, string PatientMobile, string BletSerial, int DetailCount)
@@ -387,29 +375,24 @@ namespace QuateNor
             m_NonElectronicRequest.NonElectronicPrescHead.BletSerial = BletSerial;
             // Same rule as the electronic request: fill every index from 0 to DetailCount - 1 with
             // SetDetail4NonElectronicPresc before posting.
-            m_NonElectronicRequest.NonElectronicPrescDetList = new QuateNor.CNonElectronicPrescDet[DetailCount];
-            string s = Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest);
-
-            return s;
+            m_NonElectronicRequest.NonElectronicPrescDetList = new CNonElectronicPrescDet[DetailCount];
+            return Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest);
         }
 
         public string SetDetail4NonElectronicPresc(int Idx, string DrugCode, string SrvQty, string TimesAday, string Dose, string Repeat, string DrugInstId)
         {
-            m_NonElectronicRequest.NonElectronicPrescDetList[Idx] = new QuateNor.CNonElectronicPrescDet();
+            m_NonElectronicRequest.NonElectronicPrescDetList[Idx] = new CNonElectronicPrescDet();
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].DrugCode = DrugCode;
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].SrvQty = SrvQty;
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].TimesAday = TimesAday;
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].Dose = Dose;
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].Repeat = Repeat;
             m_NonElectronicRequest.NonElectronicPrescDetList[Idx].DrugInstId = DrugInstId;
-            string s = Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest);
-            return s;
+            return Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest);
         }
 
         public string PostNonElectronicPresc(string sURL)
         {
-            string sData = "";
-            
             if (sURL == "" || sURL == null)
             {
                 sURL = m_sServiceURL + @"/api/Epresc/PostNonElectronicPresc";
@@ -417,11 +400,11 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             m_Client.Encoding = Encoding.UTF8;
-            sData = m_Client.UploadString(sURL, Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest));
+            string sData = m_Client.UploadString(sURL, Newtonsoft.Json.JsonConvert.SerializeObject(m_NonElectronicRequest));
 
             // Stored for the GetStatus, GetHeadID, error and warning accessors below; they all
             // read this last response.
-            m_NonElectronicResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<QuateNor.DetailOfPressQuery>(sData);
+            m_NonElectronicResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<DetailOfPressQuery>(sData);
 
             return sData;
         }
@@ -539,8 +522,7 @@ namespace QuateNor
             }
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
+            string sData = WebClientDownloadString(sURL);
             
             m_DrugAmountResp = Newtonsoft.Json.JsonConvert.DeserializeObject<CDrugAmountQuery>(sData);
 
@@ -592,8 +574,7 @@ namespace QuateNor
             }
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
+            string sData = WebClientDownloadString(sURL);
 
             m_DrugInstructionResp = Newtonsoft.Json.JsonConvert.DeserializeObject<CDrugInstructionQuery>(sData);
 
@@ -652,8 +633,7 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             m_Client.Encoding = Encoding.UTF8;
-            string s = m_Client.UploadString(sURL,Newtonsoft.Json.JsonConvert.SerializeObject(BC));
-            return s;   
+            return m_Client.UploadString(sURL,Newtonsoft.Json.JsonConvert.SerializeObject(BC));
         }
 
         public string Barcode_Reactivation(string sURL, string prescriptionId)
@@ -667,8 +647,7 @@ namespace QuateNor
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
             m_Client.Encoding = Encoding.UTF8;
-            string s = m_Client.UploadString(sURL, postedData);
-            return s; 
+            return m_Client.UploadString(sURL, postedData);
         }
 
         /// <summary>
@@ -690,7 +669,7 @@ namespace QuateNor
 
             m_CurSendWarningEPressResponseJSON = m_Client.UploadString(sURL, postedData);
 
-            m_CurSendWarningEPressResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<QuateNor.CPostPrescQuery>(m_CurSendWarningEPressResponseJSON);
+            m_CurSendWarningEPressResponse = Newtonsoft.Json.JsonConvert.DeserializeObject<CPostPrescQuery>(m_CurSendWarningEPressResponseJSON);
 
             return m_CurSendWarningEPressResponseJSON;
         }
@@ -741,8 +720,7 @@ namespace QuateNor
             m_Client.Encoding = Encoding.UTF8;
             // RequestId is sent both in the query string and in the JSON body.
             AddWebClientQueryString("RequestId", RequestId);
-            string s = m_Client.UploadString(sURL, postedData);
-            return s;
+            return m_Client.UploadString(sURL, postedData);
 
 
         }
@@ -755,8 +733,7 @@ namespace QuateNor
             }
             PrepareWebClient("application/json");
             AddWebClientHeader("Authorization", m_sToken);
-            string sData = "";
-            sData = WebClientDownloadString(sURL);
+            string sData = WebClientDownloadString(sURL);
             m_DrugList = Newtonsoft.Json.JsonConvert.DeserializeObject<CDrugListQuery>(sData);
 
             return sData;
